@@ -49,6 +49,7 @@ Public Class ActiveReport
         mobjFooters = mobjSections.OfType(Of GroupFooter)().Reverse().ToList()
         StartPage()
         LayOut(mobjSections.OfType(Of ReportHeader)().First())
+        Dim objDetail As Detail = mobjSections.OfType(Of Detail)().First()
         Dim objPrev As System.Data.DataRowView = Nothing
         For Each objRow As System.Data.DataRowView In CType(DataSource, System.Data.DataView)
             Dim intChanged As Integer = 0
@@ -66,7 +67,7 @@ Public Class ActiveReport
                 mobjHeaders(i).LastPage = Document.Pages.Count
                 LayOut(mobjHeaders(i))
             Next
-            LayOut(mobjSections.OfType(Of Detail)().First())
+            LayOut(objDetail)
             objPrev = objRow
         Next
         CloseGroups(0)
