@@ -112,9 +112,9 @@ Partial Public Class rptReceipt
       txtBIKO.Text = ""
     End If
   End Sub
-  Private Sub GroupHeader5_AfterPrint(ByVal sender As Object, ByVal e As System.EventArgs) Handles GroupHeader5.AfterPrint
-    ' Resetting after each slip header makes row numbering and the page row count start again for
-    ' every slip.
+  Private Sub GroupFooter5_AfterPrint(ByVal sender As Object, ByVal e As System.EventArgs) Handles GroupFooter5.AfterPrint
+    ' Resetting after each slip footer, not after the header that repeats on every page, makes row
+    ' numbering and the page row count start again for every slip.
     mintLineCnt = 0
     mintLineGyo = 0
   End Sub

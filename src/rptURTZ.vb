@@ -110,9 +110,10 @@ Public Class rptURTZ
 
     End Sub
 
-    Private Sub GroupHeader5_AfterPrint(ByVal sender As Object, ByVal e As System.EventArgs) Handles GroupHeader5.AfterPrint
+    Private Sub GroupFooter5_AfterPrint(ByVal sender As Object, ByVal e As System.EventArgs) Handles GroupFooter5.AfterPrint
 
-        ' Clearing both counters after each slip header makes every slip number its lines from 1.
+        ' Clearing both counters after each slip's footer, not after its header that repeats on every page,
+        ' makes every slip number its lines from 1.
         mintLineCnt = 0
         mintLineGyo = 0
 
