@@ -1,5 +1,5 @@
 ''' <summary>
-''' rptMT0501 の概要の説明です。
+''' rptReceipt の概要の説明です。
 ''' </summary>
 Partial Public Class rptReceipt
 

@@ -2,7 +2,7 @@ Imports cls共通処理.clsUtility
 Imports cls共通処理.mdlCommon
 
 ''' <summary>
-''' rptMT0501 の概要の説明です。
+''' rptReceipt の概要の説明です。
 ''' </summary>
 Partial Public Class rptReceipt
   Inherits DataDynamics.ActiveReports.ActiveReport
@@ -18,7 +18,7 @@ Partial Public Class rptReceipt
     InitializeReport()
 
   End Sub
-  Private Sub rptMT0501_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.DataInitialize
+  Private Sub rptReceipt_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.DataInitialize
     '================================
     'レポートの初期化
     With Me.GroupHeader1

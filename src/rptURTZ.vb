@@ -9,7 +9,7 @@ Public Class rptURTZ
     Private mintLineCnt As Integer = 0
     Private mintLineGyo As Integer = 0
 
-    Private Sub rptMT0501_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.DataInitialize
+    Private Sub rptURTZ_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.DataInitialize
 
         With Me.GroupHeader1
             .DataField = "KUBN"
