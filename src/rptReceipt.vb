@@ -79,13 +79,12 @@ Partial Public Class rptReceipt
     End If
     txtBIKO.Text = ""
     With gobjSystem
-      Dim i As Integer = 0
       ' The address block always takes the first system entry.
-      Me.lblCompany.Text = .mudtSYSTM(i).mstrNM
-      Me.lblAddress1.Text = .mudtSYSTM(i).mstrADDR1
-      Me.lblAddress2.Text = .mudtSYSTM(i).mstrADDR2
-      Me.lblTel.Text = "TEL " & .mudtSYSTM(i).mstrTEL
-      Me.lblFax.Text = "FAX " & .mudtSYSTM(i).mstrFAX
+      Me.lblCompany.Text = .mudtSYSTM(0).mstrNM
+      Me.lblAddress1.Text = .mudtSYSTM(0).mstrADDR1
+      Me.lblAddress2.Text = .mudtSYSTM(0).mstrADDR2
+      Me.lblTel.Text = "TEL " & .mudtSYSTM(0).mstrTEL
+      Me.lblFax.Text = "FAX " & .mudtSYSTM(0).mstrFAX
     End With
   End Sub
   Private Sub Detail_Format(ByVal sender As Object, ByVal e As System.EventArgs) Handles Detail.Format
